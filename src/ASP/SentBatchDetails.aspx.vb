@@ -6,6 +6,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Partial Public Class insurance_sentbatchdetails_aspx
     Inherits PF_PatientFeedBackEntry
+    Implements System.Web.SessionState.IRequiresSessionState
 
     ''' <summary>
     ''' This page class builds its entire control tree in code. Static markup between the controls

@@ -1,0 +1,30 @@
+Imports Cylaza.Mediware.CAS.Core
+
+Namespace Cylaza.Mediware.CAS.Domain
+
+    Public Class HospitalBLL
+
+        ''' <summary>The hospitals that the criteria select, with their mail settings.</summary>
+        Public Function Retrieve(ByVal crt As Criteria) As List(Of HospitalDto)
+            Dim sql As String = "SELECT * FROM HOSPITAL"
+            If crt.GetCriteria() <> "" Then sql &= " WHERE " & crt.GetCriteria()
+            Dim list As New List(Of HospitalDto)
+            For Each row As DataRow In GetTable(sql & " ORDER BY HO_CODE").Rows
+                list.Add(New HospitalDto With {
+                    .HospitalName = row("HOC_NAME").ToString(),
+                    .HospitalAddress1 = row("HOC_ADD1").ToString(),
+                    .HospitalAddress2 = row("HOC_ADD2").ToString(),
+                    .HospitalAddress3 = row("HOC_ADD3").ToString(),
+                    .HospitalAddress4 = row("HOC_ADD4").ToString(),
+                    .mailserverip = row("HOC_MAILSERVERIP").ToString(),
+                    .smtpport = CInt(row("HOC_SMTPPORT")),
+                    .flashmail = row("HOC_FLASHMAIL").ToString(),
+                    .mailidpwd = row("HOC_MAILIDPWD").ToString(),
+                    .sslenable = row("HOC_SSLENABLE").ToString()})
+            Next
+            Return list
+        End Function
+
+    End Class
+
+End Namespace

@@ -1,0 +1,6 @@
+Namespace Cylaza.Mediware.CAS.Domain
+
+    Public Class PFeedBackDto
+    End Class
+
+End Namespace

@@ -1,0 +1,45 @@
+Imports System.IO
+
+' Send Mail on the sample batches, read from the mail server stand-in's maildir.
+Public Class MailTests
+
+    Private Shared Function MessagesTo(ByVal address As String) As List(Of String)
+        Dim folder As String = Path.Combine(PageClient.RepoRoot, "stubs", "run", "maildir", "new")
+        If Not Directory.Exists(folder) Then Return New List(Of String)
+        Return Directory.GetFiles(folder).Select(AddressOf File.ReadAllText).
+            Where(Function(m) m.Contains("X-RcptTo: " & address)).ToList()
+    End Function
+
+    Private Shared Function SendMail(ByVal query As String) As String
+        Return New PageClient(query).PostBack("btnMail", New Dictionary(Of String, String))
+    End Function
+
+    <Theory>
+    <InlineData("BatchNo=B0001&Status=Sent", "bills@mediassist.example", "MediAssist TPA<br/>44 Residency Road<br/>Bengaluru<br/>080-5550199", "OP1001 OP1002 OP1003")>
+    <InlineData("BatchNo=B0002&Status=Acknowledged", "claims@starhealth.example", "Star Health Insurance<br/>5 Marine Drive<br/>Mumbai<br/>022-5550101", "OP1004 OP1005")>
+    <InlineData("BatchNo=B0003&Status=Sent&custcode=C001", "accounts@acme.example", "Acme Industries<br/>Plot 17, Industrial Estate<br/>Aluva<br/>0484-5550123", "OP1006 OP1007")>
+    Public Sub SendMail_DeliversTheBillListToThePayer(ByVal query As String, ByVal payer As String, ByVal address As String, ByVal bills As String)
+        Dim batchNo As String = query.Substring(8, 5)
+        Assert.Contains("ShowError('Warning','Mail Sent')", SendMail(query))
+        Dim message As String = MessagesTo(payer).Last(Function(m) m.Contains(batchNo))
+        Assert.Contains("From: claims@hospital.example", message)
+        Assert.Contains("To,<br />" & address & "</p>", message)
+        For Each bill As String In bills.Split(" "c)
+            Assert.Contains(">" & bill & "</td>", message)
+        Next
+        Assert.Contains("content-id: <hospitallogo.png>", message.ToLowerInvariant())
+        Assert.Contains("cid:HospitalLogo.png", message)
+    End Sub
+
+    <Fact>
+    Public Sub SendMail_ToAPayerThatTakesNoMail_SendsNothing()
+        Assert.Contains("ShowError('Warning','Mail sending paramater is not set.')", SendMail("BatchNo=B0005&Status=Sent"))
+        Assert.Empty(MessagesTo("post@paperonly.example"))
+    End Sub
+
+    <Fact>
+    Public Sub SendMail_ToACompanyWithoutAddress_ShowsTheError()
+        Assert.Contains("ShowError('Error','Receipients Email Address cannot be empty');", SendMail("BatchNo=B0004&Status=Sent"))
+    End Sub
+
+End Class
