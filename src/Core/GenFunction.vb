@@ -11,7 +11,7 @@ Namespace Cylaza.Mediware.CAS.Core
             Directory.CreateDirectory(folder)
             File.AppendAllText(Path.Combine(folder, "ErrorLog.txt"),
                 DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & " " & message & " " &
-                String.Join(" ", details) & vbCrLf & If(ex Is Nothing, "", ex.ToString() & vbCrLf))
+                String.Join(" ", details) & vbCrLf & ex.ToString() & vbCrLf)
         End Sub
 
         ''' <summary>
