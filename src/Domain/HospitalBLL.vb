@@ -6,8 +6,9 @@ Namespace Cylaza.Mediware.CAS.Domain
 
         ''' <summary>The hospitals that the criteria select, with their mail settings.</summary>
         Public Function Retrieve(ByVal crt As Criteria) As List(Of HospitalDto)
+            Dim condition As String = crt.GetCriteria()
             Dim sql As String = "SELECT * FROM HOSPITAL"
-            If crt.GetCriteria() <> "" Then sql &= " WHERE " & crt.GetCriteria()
+            If condition <> "" Then sql &= " WHERE " & condition
             Dim list As New List(Of HospitalDto)
             For Each row As DataRow In GetTable(sql & " ORDER BY HO_CODE").Rows
                 list.Add(New HospitalDto With {

@@ -22,9 +22,10 @@ Namespace Cylaza.Mediware.CAS.Domain
         End Function
 
         ''' <summary>
-        ''' The sent batches, one row each, their dates as dd/MM/yyyy text. filterMode "NoFilter" takes every send date, else those
-        ''' from fromDate to toDate; condition is SQL appended to the WHERE clause, with the batch
-        ''' table named INS_ECLAIMSUB. This page passes the other filters empty.
+        ''' The sent batches, one row each, their dates as dd/MM/yyyy text. filterMode "NoFilter"
+        ''' takes every send date, else those from fromDate to toDate; condition is SQL appended to
+        ''' the WHERE clause, with the batch table named INS_ECLAIMSUB. This page passes the other
+        ''' filters empty.
         ''' </summary>
         Public Function GetBatchDetails(ByVal fromDate As Date, ByVal toDate As Date, ByVal insurance As String, ByVal tpa As String,
                                         ByVal customer As String, ByVal filterMode As String, ByVal condition As String,
