@@ -4,7 +4,9 @@
 INSERT INTO HOSPITAL (HO_CODE, HOC_NAME, HOC_ADD1, HOC_ADD2, HOC_ADD3, HOC_ADD4, HOC_DECIMAL, HOC_WEB_IMAGEPATH,
                       HOC_MAILSERVERIP, HOC_SMTPPORT, HOC_FLASHMAIL, HOC_MAILIDPWD, HOC_SSLENABLE)
 VALUES ('H001', 'City General Hospital', '12 Park Road', 'Central District', '', 'Kochi 682001', 2,
-        'http://127.0.0.1:8080/HospitalImages', '127.0.0.1', 2525, 'claims@hospital.example', '', '0');
+        'http://127.0.0.1:8080/HospitalImages', '127.0.0.1', 2525, 'claims@hospital.example', '', '0'),
+       ('A000', 'Riverside Clinic', '3 Canal Street', 'West Fort', '', 'Thrissur 680004', 3,
+        'http://127.0.0.1:8080/HospitalImages/Riverside', '127.0.0.1', 2525, 'billing@riverside.example', '', '0');
 
 INSERT INTO INS_COMPANY VALUES
     ('I001', 'Star Health Insurance', '5 Marine Drive', 'Mumbai', '022-5550101', 'claims@starhealth.example', 'Y'),
@@ -28,7 +30,8 @@ INSERT INTO CREDIT_BILL VALUES
     ('OP1007', 'OP', 'PT0007', 'LATHA KRISHNAN', '', '2026-11-19', '2026-11-19', '', 'EMP-312', 1500.00, 0, 1500.00),
     ('OP1008', 'OP', 'PT0008', 'VINOD KUMAR', '', '2026-11-20', '2026-11-20', 'CL-7008', 'UH-9008', 3000.00, 500.00, 2500.00),
     ('OP1009', 'IP', 'PT0009', 'DEEPA S', 'IP504', '2026-11-21', '2026-11-17', 'CL-7009', 'UH-9009', 9000.00, 0, 9000.00),
-    ('OP1010', 'OP', 'PT0010', 'ARUN PILLAI', '', '2026-11-22', '2026-11-22', 'CL-7010', 'UH-9010', 1200.00, 200.00, 1000.00);
+    ('OP1010', 'OP', 'PT0010', 'ARUN PILLAI', '', '2026-11-22', '2026-11-22', 'CL-7010', 'UH-9010', 1200.00, 200.00, 1000.00),
+    ('RC2001', 'IP', 'RP0001', 'NEHA VARMA', 'IP801', '2026-11-08', '2026-11-04', 'CL-8001', 'UH-9101', 15400.25, 400.00, 15000.25);
 
 INSERT INTO INS_ECLAIMSUB (INN_SUBNO, HO_CODE, IND_SUBFROM, IND_SUBTO, INC_CODE, TPA_CODE, CU_CODE, INS_SEND_BY,
                            INS_COURIERNAME, INS_CONSITMENTNO, INS_SEND_DTE, INS_SEND_REMARK, INC_FILENAME,
@@ -42,11 +45,14 @@ INSERT INTO INS_ECLAIMSUB (INN_SUBNO, HO_CODE, IND_SUBFROM, IND_SUBTO, INC_CODE,
     ('B0004', 'H001', '2026-11-01', '2026-11-22', 'I002', NULL, NULL, 'M', '', '',
      '2026-11-29', 'Resubmitted with queries answered', NULL, 'S', NULL, NULL, NULL),
     ('B0005', 'H001', '2026-11-20', '2026-11-22', 'I003', 'T002', NULL, 'C', 'Swift Couriers', 'SC-1002',
-     '2026-11-30', '', NULL, 'S', NULL, NULL, NULL);
+     '2026-11-30', '', NULL, 'S', NULL, NULL, NULL),
+    ('B0006', 'A000', '2026-11-01', '2026-11-15', 'I001', 'T001', NULL, 'C', 'Blue Courier', 'CN-451190',
+     '2026-11-28', 'Riverside Clinic claims', 'claims_B0006.txt', 'S', NULL, NULL, NULL);
 
 INSERT INTO INS_ECLAIMSUB_BILL VALUES
     ('B0001', 'OP1001'), ('B0001', 'OP1002'), ('B0001', 'OP1003'),
     ('B0002', 'OP1004'), ('B0002', 'OP1005'),
     ('B0003', 'OP1006'), ('B0003', 'OP1007'),
     ('B0004', 'OP1003'), ('B0004', 'OP1008'),
-    ('B0005', 'OP1009'), ('B0005', 'OP1010');
+    ('B0005', 'OP1009'), ('B0005', 'OP1010'),
+    ('B0006', 'RC2001');

@@ -14,7 +14,7 @@ Public Class DataFixture
             con.Open()
             Dim sql As String = "DROP SCHEMA IF EXISTS datatests CASCADE; CREATE SCHEMA datatests; SET search_path TO datatests;" &
                 schemaSql & "
-                INSERT INTO HOSPITAL (HO_CODE, HOC_NAME, HOC_DECIMAL) VALUES ('H1', 'First Hospital', 3), ('H2', 'Second Hospital', 2);
+                INSERT INTO HOSPITAL (HO_CODE, HOC_NAME) VALUES ('H1', 'First Hospital'), ('H2', 'Second Hospital');
                 INSERT INTO INS_COMPANY (INC_CODE, INC_DESC, INC_EMAIL) VALUES ('I1', 'Alpha Insurance', 'a@alpha.example');
                 INSERT INTO TPA (TPA_CODE, TPA_NAME, TPA_EMAILREQ) VALUES ('T1', 'Beta TPA', 'N');
                 INSERT INTO CORP_CUSTOMER (CUC_CODE, HO_CODE, CUC_NAME) VALUES ('C1', 'H1', 'Gamma Ltd'), ('C1', 'H2', 'Delta Ltd');
@@ -114,11 +114,6 @@ Public Class DataLayerTests
         Assert.Equal({"T", "N"}, {tpa("TYPE"), tpa("EMAILREQ")})
         Dim customer As DataRow = _ins.Getcorperate_Customer("C1", "H2", "N").Rows.Cast(Of DataRow)().Single()
         Assert.Equal({"C", "Delta Ltd"}, {customer("TYPE"), customer("CUC_NAME")})
-    End Sub
-
-    <Fact>
-    Public Sub AmountFormat_FollowsTheHospitalsDecimalPlaces()
-        Assert.Equal("#0.000", _ins.FormatDecimal())
     End Sub
 
     <Fact>

@@ -32,6 +32,15 @@ Public Class MailTests
     End Sub
 
     <Fact>
+    Public Sub SendMail_ComesOnceFromTheSignedInHospital()
+        Assert.Contains("ShowError('Warning','Mail Sent')", New PageClient("BatchNo=B0006&Status=Sent", "A000").PostBack("btnMail", New Dictionary(Of String, String)))
+        Dim message As String = MessagesTo("bills@mediassist.example").Where(Function(m) m.Contains("B0006")).Single()
+        Assert.Contains("From: billing@riverside.example", message)
+        Assert.Contains("<strong>Riverside Clinic</strong>", message)
+        Assert.Contains(">RC2001</td>", message)
+    End Sub
+
+    <Fact>
     Public Sub SendMail_ToAPayerThatTakesNoMail_SendsNothing()
         Assert.Contains("ShowError('Warning','Mail sending paramater is not set.')", SendMail("BatchNo=B0005&Status=Sent"))
         Assert.Empty(MessagesTo("post@paperonly.example"))

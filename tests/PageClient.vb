@@ -3,8 +3,8 @@ Imports System.Net
 Imports System.Net.Http
 Imports System.Text.RegularExpressions
 
-' Drives the page as the host serves it (stubs/start), as a browser does: signs in through the
-' sign-in stand-in, then reads the page and posts it back.
+' Drives the page as the host serves it (stubs/start), as a browser does: signs in to a hospital
+' through the sign-in stand-in, then reads the page and posts it back.
 Public Class PageClient
 
     Public Const Site As String = "http://127.0.0.1:8080"
@@ -22,9 +22,9 @@ Public Class PageClient
         End Get
     End Property
 
-    Public Sub New(ByVal query As String)
+    Public Sub New(ByVal query As String, Optional ByVal hoCode As String = "H001")
         _url = Site & "/Insurance/SentBatchDetails.aspx?" & query
-        Html = Fetch(Site & "/SignIn.ashx?HoCode=H001&UserCode=U001&ReturnUrl=" & Uri.EscapeDataString(_url))
+        Html = Fetch(Site & "/SignIn.ashx?HoCode=" & hoCode & "&UserCode=U001&ReturnUrl=" & Uri.EscapeDataString(_url))
     End Sub
 
     Public Function Fetch(ByVal url As String) As String

@@ -27,6 +27,16 @@ Public Class PageTests
     End Sub
 
     <Fact>
+    Public Sub OtherHospitalsBatch_ShowsItsOwnAmountFormatAndAttachment()
+        Dim page As New PageClient("BatchNo=B0006&Status=Sent", "A000")
+        Assert.Equal("#0.000", page.Value("hdndecimal"))
+        Assert.Equal({"RC2001", "15400.250", "400.000", "15000.250"}, page.GridRows().Single().Where(Function(c, i) i = 4 OrElse i >= 12))
+        Dim link As String = Text.RegularExpressions.Regex.Match(page.Tag("_a_claim"), "href=""([^""]*)""").Groups(1).Value
+        Assert.Equal(PageClient.Site & "/HospitalImages/Riverside/PatientDocs/0000000000/DischargeBill/claims_B0006.txt", link)
+        Assert.Contains("B0006", page.Fetch(link))
+    End Sub
+
+    <Fact>
     Public Sub CustomerBatch_ShowsTheCustomersBillsWithoutAttachment()
         Dim page As New PageClient("BatchNo=B0003&Status=Sent&custcode=C001")
         Assert.Equal({"Acme Industries", "C001", "", "MAIL", "Courier Company"},

@@ -6,11 +6,9 @@ Namespace Cylaza.Mediware.CAS.Domain
 
         ''' <summary>The hospitals that the criteria select, with their mail settings.</summary>
         Public Function Retrieve(ByVal crt As Criteria) As List(Of HospitalDto)
-            Dim condition As String = crt.GetCriteria()
-            Dim sql As String = "SELECT * FROM HOSPITAL"
-            If condition <> "" Then sql &= " WHERE " & condition
+            Dim sql As String = "SELECT * FROM HOSPITAL WHERE " & crt.GetCriteria()
             Dim list As New List(Of HospitalDto)
-            For Each row As DataRow In GetTable(sql & " ORDER BY HO_CODE").Rows
+            For Each row As DataRow In GetTable(sql, "hoCode", crt.HoCode).Rows
                 list.Add(New HospitalDto With {
                     .HospitalName = row("HOC_NAME").ToString(),
                     .HospitalAddress1 = row("HOC_ADD1").ToString(),

@@ -15,9 +15,9 @@ Namespace Cylaza.Mediware.CAS.Domain
             " LEFT JOIN CORP_CUSTOMER c ON c.CUC_CODE = s.CU_CODE AND c.HO_CODE = s.HO_CODE" &
             " WHERE s.HO_CODE = @hoCode AND s.INN_SUBNO = @batchNo"
 
-        ''' <summary>The Format pattern of amounts, from the hospital's decimal places: 2 gives "#0.00".</summary>
+        ''' <summary>The Format pattern of amounts, from the signed-in hospital's decimal places: 2 gives "#0.00".</summary>
         Public Function FormatDecimal() As String
-            Dim places As Integer = CInt(GetTable("SELECT HOC_DECIMAL FROM HOSPITAL ORDER BY HO_CODE LIMIT 1").Rows(0)(0))
+            Dim places As Integer = CInt(SignedInHospital("HOC_DECIMAL").Rows(0)(0))
             Return "#0" & If(places > 0, "." & New String("0"c, places), "")
         End Function
 
@@ -45,9 +45,15 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return GetTable(sql & condition & " ORDER BY INS_ECLAIMSUB.INN_SUBNO", "fromDate", fromDate.Date, "toDate", toDate.Date)
         End Function
 
-        ''' <summary>One row: the web address under which the patient documents lie.</summary>
+        ''' <summary>One row: the web address under which the signed-in hospital's patient documents lie.</summary>
         Public Function Getweblink() As DataTable
-            Return GetTable("SELECT HOC_WEB_IMAGEPATH FROM HOSPITAL ORDER BY HO_CODE LIMIT 1")
+            Return SignedInHospital("HOC_WEB_IMAGEPATH")
+        End Function
+
+        ' The given column of the signed-in hospital's row.
+        Private Function SignedInHospital(ByVal column As String) As DataTable
+            Dim crt As New Criteria
+            Return GetTable("SELECT " & column & " FROM HOSPITAL WHERE " & crt.GetCriteria(), "hoCode", crt.HoCode)
         End Function
 
         ''' <summary>The bills of a batch of the hospital. This page passes the other filters empty.</summary>
