@@ -6,9 +6,8 @@ Namespace Cylaza.Mediware.CAS.Domain
 
         ''' <summary>The hospitals that the criteria select, with their mail settings.</summary>
         Public Function Retrieve(ByVal crt As Criteria) As List(Of HospitalDto)
-            Dim sql As String = "SELECT * FROM HOSPITAL WHERE " & crt.GetCriteria()
             Dim list As New List(Of HospitalDto)
-            For Each row As DataRow In GetTable(sql, "hoCode", crt.HoCode).Rows
+            For Each row As DataRow In SelectColumns("*", crt).Rows
                 list.Add(New HospitalDto With {
                     .HospitalName = row("HOC_NAME").ToString(),
                     .HospitalAddress1 = row("HOC_ADD1").ToString(),
@@ -22,6 +21,11 @@ Namespace Cylaza.Mediware.CAS.Domain
                     .sslenable = row("HOC_SSLENABLE").ToString()})
             Next
             Return list
+        End Function
+
+        ''' <summary>The given columns of the hospitals that the criteria select.</summary>
+        Friend Function SelectColumns(ByVal columns As String, ByVal crt As Criteria) As DataTable
+            Return GetTable("SELECT " & columns & " FROM HOSPITAL WHERE " & crt.GetCriteria(), "hoCode", crt.HoCode)
         End Function
 
     End Class

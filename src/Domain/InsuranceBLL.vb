@@ -17,7 +17,7 @@ Namespace Cylaza.Mediware.CAS.Domain
 
         ''' <summary>The Format pattern of amounts, from the signed-in hospital's decimal places: 2 gives "#0.00".</summary>
         Public Function FormatDecimal() As String
-            Dim places As Integer = CInt(SignedInHospital("HOC_DECIMAL").Rows(0)(0))
+            Dim places As Integer = CInt(New HospitalBLL().SelectColumns("HOC_DECIMAL", New Criteria).Rows(0)(0))
             Return "#0" & If(places > 0, "." & New String("0"c, places), "")
         End Function
 
@@ -47,13 +47,7 @@ Namespace Cylaza.Mediware.CAS.Domain
 
         ''' <summary>One row: the web address under which the signed-in hospital's patient documents lie.</summary>
         Public Function Getweblink() As DataTable
-            Return SignedInHospital("HOC_WEB_IMAGEPATH")
-        End Function
-
-        ' The given column of the signed-in hospital's row.
-        Private Function SignedInHospital(ByVal column As String) As DataTable
-            Dim crt As New Criteria
-            Return GetTable("SELECT " & column & " FROM HOSPITAL WHERE " & crt.GetCriteria(), "hoCode", crt.HoCode)
+            Return New HospitalBLL().SelectColumns("HOC_WEB_IMAGEPATH", New Criteria)
         End Function
 
         ''' <summary>The bills of a batch of the hospital. This page passes the other filters empty.</summary>
