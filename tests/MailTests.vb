@@ -10,8 +10,8 @@ Public Class MailTests
             Where(Function(m) m.Contains("X-RcptTo: " & address)).ToList()
     End Function
 
-    Private Shared Function SendMail(ByVal query As String) As String
-        Return New PageClient(query).PostBack("btnMail", New Dictionary(Of String, String))
+    Private Shared Function SendMail(ByVal query As String, Optional ByVal hoCode As String = "H001") As String
+        Return New PageClient(query, hoCode).PostBack("btnMail", New Dictionary(Of String, String))
     End Function
 
     <Theory>
@@ -33,7 +33,7 @@ Public Class MailTests
 
     <Fact>
     Public Sub SendMail_ComesOnceFromTheSignedInHospital()
-        Assert.Contains("ShowError('Warning','Mail Sent')", New PageClient("BatchNo=B0006&Status=Sent", "A000").PostBack("btnMail", New Dictionary(Of String, String)))
+        Assert.Contains("ShowError('Warning','Mail Sent')", SendMail("BatchNo=B0006&Status=Sent", "A000"))
         Dim message As String = MessagesTo("bills@mediassist.example").Where(Function(m) m.Contains("B0006")).Single()
         Assert.Contains("From: billing@riverside.example", message)
         Assert.Contains("<strong>Riverside Clinic</strong>", message)

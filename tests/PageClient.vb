@@ -31,7 +31,8 @@ Public Class PageClient
         Return _http.GetStringAsync(url).Result
     End Function
 
-    Private Shared Function Attr(ByVal tag As String, ByVal name As String) As String
+    ''' <summary>An attribute of a tag, decoded; Nothing when the tag has none.</summary>
+    Public Shared Function Attr(ByVal tag As String, ByVal name As String) As String
         Dim m As Match = Regex.Match(tag, "\s" & name & "=""([^""]*)""")
         Return If(m.Success, WebUtility.HtmlDecode(m.Groups(1).Value), Nothing)
     End Function

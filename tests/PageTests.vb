@@ -19,7 +19,7 @@ Public Class PageTests
         Assert.Equal("#0.00", page.Value("hdndecimal"))
         Assert.Equal("61800.50", page.Value("lbl_totalamt"))
         Assert.Contains("var BatchNo = 'B0001';", page.Html)
-        Dim link As String = Text.RegularExpressions.Regex.Match(page.Tag("_a_claim"), "href=""([^""]*)""").Groups(1).Value
+        Dim link As String = PageClient.Attr(page.Tag("_a_claim"), "href")
         Assert.Equal(PageClient.Site & "/HospitalImages/PatientDocs/0000000000/DischargeBill/claims_B0001.txt", link)
         Assert.Equal("claims_B0001.txt", page.Value("_a_claim"))
         Assert.Contains("B0001", page.Fetch(link))
@@ -31,7 +31,7 @@ Public Class PageTests
         Dim page As New PageClient("BatchNo=B0006&Status=Sent", "A000")
         Assert.Equal("#0.000", page.Value("hdndecimal"))
         Assert.Equal({"RC2001", "15400.250", "400.000", "15000.250"}, page.GridRows().Single().Where(Function(c, i) i = 4 OrElse i >= 12))
-        Dim link As String = Text.RegularExpressions.Regex.Match(page.Tag("_a_claim"), "href=""([^""]*)""").Groups(1).Value
+        Dim link As String = PageClient.Attr(page.Tag("_a_claim"), "href")
         Assert.Equal(PageClient.Site & "/HospitalImages/Riverside/PatientDocs/0000000000/DischargeBill/claims_B0006.txt", link)
         Assert.Contains("B0006", page.Fetch(link))
     End Sub
