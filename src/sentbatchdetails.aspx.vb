@@ -33,8 +33,10 @@ Partial Class PF_PatientFeedBackEntry
                     txtDate.Enabled = True
                     txtRemarks.Enabled = True
                 Else
-                    txtDate.Text = dt.Rows(0)("INS_ACKN_EDATE").ToString
-                    txtRemarks.Text = dt.Rows(0)("INS_ACKN_REMARK").ToString
+                    If dt.Rows.Count > 0 Then
+                        txtDate.Text = dt.Rows(0)("INS_ACKN_EDATE").ToString
+                        txtRemarks.Text = dt.Rows(0)("INS_ACKN_REMARK").ToString
+                    End If
                     txtDate.Enabled = False
                     txtRemarks.Enabled = False
                     btnSave.Enabled = False
@@ -213,6 +215,7 @@ Partial Class PF_PatientFeedBackEntry
             Dim objgenfun As New GenFunction
 
             objgenfun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','" & ex.Message.Replace("'", "") & "');")
         End Try
 
     End Sub
@@ -220,6 +223,7 @@ Partial Class PF_PatientFeedBackEntry
         Try
             Dim strCreditTotal As String
             Dim count As Integer = 0
+            Dim mailSent As Boolean = False
             Dim grid As New DataTable
             Dim sb As New StringBuilder
             Dim currentTime As DateTime = System.DateTime.Now
@@ -307,8 +311,8 @@ Partial Class PF_PatientFeedBackEntry
                         obj.mailserverip = "smtp.gmail.com"
                     End If
                     If obj.flashmail = "" Then
-                        obj.flashmail = "noreply@mail.example"
-                        obj.mailidpwd = "YOUR_SMTP_PASSWORD"
+                        obj.flashmail = ConfigurationManager.AppSettings("FlashMail")
+                        obj.mailidpwd = ConfigurationManager.AppSettings("MailIdPwd")
                         obj.sslenable = 1
                     End If
 
@@ -360,8 +364,8 @@ Partial Class PF_PatientFeedBackEntry
                                     If Custtable.Rows(j)("PHNO").ToString <> "" Then
                                         TpaCusAdrs = TpaCusAdrs & "<br/>" & Custtable.Rows(j)("PHNO").ToString
                                     End If
-                                    strPrint1 = Replace(strPrint1, "[Address]", TpaCusAdrs)
-                                    msg1.Body = strPrint1
+                                    msg1 = New MailMessage With {.Subject = msg1.Subject, .IsBodyHtml = True}
+                                    msg1.Body = Replace(strPrint1, "[Address]", TpaCusAdrs)
                                     msg1.From = New MailAddress(obj.flashmail)
                                     msg1.[To].Add(Custtable.Rows(j)("EMAILID").ToString)
                                     If Custtable.Rows(j)("EMAILREQ").ToString = "N" Then
@@ -388,6 +392,9 @@ Partial Class PF_PatientFeedBackEntry
                                     End If
                                     smtp.Port = obj.smtpport
                                     smtp.Send(msg1)
+                                    mailSent = True
+                                    msg1.Dispose()
+                                    smtp.Dispose()
                                 Else
                                     msg1.Dispose()
                                 End If
@@ -406,8 +413,8 @@ Partial Class PF_PatientFeedBackEntry
                                     If Custtable.Rows(j)("PHNO").ToString <> "" Then
                                         InsCusAdrs = InsCusAdrs & "<br/>" & Custtable.Rows(j)("PHNO").ToString
                                     End If
-                                    strPrint = Replace(strPrint, "[Address]", InsCusAdrs)
-                                    msg.Body = strPrint
+                                    msg = New MailMessage With {.Subject = msg.Subject, .IsBodyHtml = True}
+                                    msg.Body = Replace(strPrint, "[Address]", InsCusAdrs)
                                     msg.From = New MailAddress(obj.flashmail)
                                     If IsDBNull(Custtable.Rows(j)("EMAILID")) Or Custtable.Rows(j)("EMAILID").ToString = "" Then
                                         Throw New Exception("Receipients Email Address cannot be empty")
@@ -434,6 +441,9 @@ Partial Class PF_PatientFeedBackEntry
                                         End If
                                         smtp.Port = obj.smtpport
                                         smtp.Send(msg)
+                                        mailSent = True
+                                        msg.Dispose()
+                                        smtp.Dispose()
                                     End If
                                 Else
                                     msg.Dispose()
@@ -455,10 +465,10 @@ Partial Class PF_PatientFeedBackEntry
                                     strPrint = Replace(strPrint, "[Address]", CorprateCusAdrs)
                                     msg.Body = strPrint
                                     msg.From = New MailAddress(obj.flashmail)
-                                    msg.[To].Add(Custtable.Rows(j)("CUC_EMAIL").ToString)
                                     If Custtable.Rows(j)("CUC_EMAIL").ToString = "" Then
                                         msg.Dispose()
                                     Else
+                                        msg.[To].Add(Custtable.Rows(j)("CUC_EMAIL").ToString)
                                         Dim imageurlHos As String = Server.MapPath("~/img/HospitalLogo.png")
 
                                         Dim attachhosImg As New Net.Mail.Attachment(imageurlHos)
@@ -476,6 +486,9 @@ Partial Class PF_PatientFeedBackEntry
                                         End If
                                         smtp.Port = obj.smtpport
                                         smtp.Send(msg)
+                                        mailSent = True
+                                        msg.Dispose()
+                                        smtp.Dispose()
                                     End If
                                 Else
                                     msg.Dispose()
@@ -492,6 +505,8 @@ Partial Class PF_PatientFeedBackEntry
             End If
             If count <> 0 Then
                 RunScript("ShowError('Warning','Mail sending paramater is not set.')")
+            ElseIf Not mailSent Then
+                RunScript("ShowError('Warning','Mail not sent')")
             Else
                 RunScript("ShowError('Warning','Mail Sent')")
             End If

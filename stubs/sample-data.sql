@@ -11,14 +11,19 @@ VALUES ('H001', 'City General Hospital', '12 Park Road', 'Central District', '',
 INSERT INTO INS_COMPANY VALUES
     ('I001', 'Star Health Insurance', '5 Marine Drive', 'Mumbai', '022-5550101', 'claims@starhealth.example', 'Y'),
     ('I002', 'National Assurance', '9 Ring Road', 'Delhi', '', NULL, 'Y'),
-    ('I003', 'Quiet Insurance', '3 Lake View', 'Pune', '', 'office@quiet.example', 'N');
+    ('I003', 'Quiet Insurance', '3 Lake View', 'Pune', '', 'office@quiet.example', 'N'),
+    ('I004', 'Unity Health', '21 Hill Road', 'Mumbai', '', 'mumbai@unity.example', 'Y'),
+    ('I005', 'Unity Health', '8 Mall Road', 'Delhi', '', 'delhi@unity.example', 'Y');
 
 INSERT INTO TPA VALUES
     ('T001', 'MediAssist TPA', '44 Residency Road', 'Bengaluru', '080-5550199', 'bills@mediassist.example', 'Y'),
-    ('T002', 'Paper Only TPA', '7 Fort Street', 'Chennai', '', 'post@paperonly.example', 'N');
+    ('T002', 'Paper Only TPA', '7 Fort Street', 'Chennai', '', 'post@paperonly.example', 'N'),
+    ('T003', 'Unity Health', '2 Lake Road', 'Kolkata', '', 'kolkata@unity.example', 'Y'),
+    ('T004', 'Unity Health', '5 Beach Road', 'Chennai', '', 'chennai@unity.example', 'Y');
 
 INSERT INTO CORP_CUSTOMER VALUES
-    ('C001', 'H001', 'Acme Industries', 'Plot 17, Industrial Estate', 'Aluva', '0484-5550123', 'accounts@acme.example');
+    ('C001', 'H001', 'Acme Industries', 'Plot 17, Industrial Estate', 'Aluva', '0484-5550123', 'accounts@acme.example'),
+    ('C002', 'H001', 'Bharat Textiles', 'Mill Road', 'Kalamassery', '', '');
 
 INSERT INTO CREDIT_BILL VALUES
     ('OP1001', 'IP', 'PT0001', 'ANITA MENON', 'IP501', '2026-11-02', '2026-10-28', 'CL-7001', 'UH-9001', 25000.00, 2000.00, 23000.00),
@@ -31,7 +36,10 @@ INSERT INTO CREDIT_BILL VALUES
     ('OP1008', 'OP', 'PT0008', 'VINOD KUMAR', '', '2026-11-20', '2026-11-20', 'CL-7008', 'UH-9008', 3000.00, 500.00, 2500.00),
     ('OP1009', 'IP', 'PT0009', 'DEEPA S', 'IP504', '2026-11-21', '2026-11-17', 'CL-7009', 'UH-9009', 9000.00, 0, 9000.00),
     ('OP1010', 'OP', 'PT0010', 'ARUN PILLAI', '', '2026-11-22', '2026-11-22', 'CL-7010', 'UH-9010', 1200.00, 200.00, 1000.00),
-    ('RC2001', 'IP', 'RP0001', 'NEHA VARMA', 'IP801', '2026-11-08', '2026-11-04', 'CL-8001', 'UH-9101', 15400.25, 400.00, 15000.25);
+    ('RC2001', 'IP', 'RP0001', 'NEHA VARMA', 'IP801', '2026-11-08', '2026-11-04', 'CL-8001', 'UH-9101', 15400.25, 400.00, 15000.25),
+    ('OP1011', 'OP', 'PT0011', 'GEETHA RAO', '', '2026-11-23', '2026-11-23', 'CL-7011', 'UH-9011', 700.00, 0, 700.00),
+    ('OP1012', 'OP', 'PT0012', 'KIRAN DAS', '', '2026-11-23', '2026-11-23', 'CL-7012', 'UH-9012', 900.00, 0, 900.00),
+    ('OP1013', 'OP', 'PT0013', 'SAJAN PAUL', '', '2026-11-24', '2026-11-24', '', 'EMP-401', 1100.00, 100.00, 1000.00);
 
 INSERT INTO INS_ECLAIMSUB (INN_SUBNO, HO_CODE, IND_SUBFROM, IND_SUBTO, INC_CODE, TPA_CODE, CU_CODE, INS_SEND_BY,
                            INS_COURIERNAME, INS_CONSITMENTNO, INS_SEND_DTE, INS_SEND_REMARK, INC_FILENAME,
@@ -47,7 +55,13 @@ INSERT INTO INS_ECLAIMSUB (INN_SUBNO, HO_CODE, IND_SUBFROM, IND_SUBTO, INC_CODE,
     ('B0005', 'H001', '2026-11-20', '2026-11-22', 'I003', 'T002', NULL, 'C', 'Swift Couriers', 'SC-1002',
      '2026-11-30', '', NULL, 'S', NULL, NULL, NULL),
     ('B0006', 'A000', '2026-11-01', '2026-11-15', 'I001', 'T001', NULL, 'C', 'Blue Courier', 'CN-451190',
-     '2026-11-28', 'Riverside Clinic claims', 'claims_B0006.txt', 'S', NULL, NULL, NULL);
+     '2026-11-28', 'Riverside Clinic claims', 'claims_B0006.txt', 'S', NULL, NULL, NULL),
+    ('B0007', 'H001', '2026-11-23', '2026-11-23', 'I004', NULL, NULL, 'M', '', '',
+     '2026-12-01', '', NULL, 'S', NULL, NULL, NULL),
+    ('B0008', 'H001', '2026-11-23', '2026-11-23', 'I004', 'T003', NULL, 'M', '', '',
+     '2026-12-01', '', NULL, 'S', NULL, NULL, NULL),
+    ('B0009', 'H001', '2026-11-24', '2026-11-24', NULL, NULL, 'C002', 'M', '', '',
+     '2026-12-02', '', NULL, 'S', NULL, NULL, NULL);
 
 INSERT INTO INS_ECLAIMSUB_BILL VALUES
     ('B0001', 'OP1001'), ('B0001', 'OP1002'), ('B0001', 'OP1003'),
@@ -55,4 +69,5 @@ INSERT INTO INS_ECLAIMSUB_BILL VALUES
     ('B0003', 'OP1006'), ('B0003', 'OP1007'),
     ('B0004', 'OP1003'), ('B0004', 'OP1008'),
     ('B0005', 'OP1009'), ('B0005', 'OP1010'),
-    ('B0006', 'RC2001');
+    ('B0006', 'RC2001'),
+    ('B0007', 'OP1011'), ('B0008', 'OP1012'), ('B0009', 'OP1013');

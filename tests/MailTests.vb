@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Text.RegularExpressions
 
 ' Send Mail on the sample batches, read from the mail server stand-in's maildir.
 Public Class MailTests
@@ -38,6 +39,23 @@ Public Class MailTests
         Assert.Contains("From: billing@riverside.example", message)
         Assert.Contains("<strong>Riverside Clinic</strong>", message)
         Assert.Contains(">RC2001</td>", message)
+    End Sub
+
+    <Theory>
+    <InlineData("B0007", "mumbai@unity.example", "21 Hill Road<br/>Mumbai", "delhi@unity.example", "8 Mall Road<br/>Delhi")>
+    <InlineData("B0008", "kolkata@unity.example", "2 Lake Road<br/>Kolkata", "chennai@unity.example", "5 Beach Road<br/>Chennai")>
+    Public Sub SendMail_ToPayersSharingAName_SendsEachItsOwnMail(ByVal batchNo As String, ByVal ParamArray payersAndAddresses As String())
+        Assert.Contains("ShowError('Warning','Mail Sent')", SendMail("BatchNo=" & batchNo & "&Status=Sent"))
+        For i As Integer = 0 To payersAndAddresses.Length - 1 Step 2
+            Dim message As String = MessagesTo(payersAndAddresses(i)).Where(Function(m) m.Contains(batchNo)).Single()
+            Assert.Contains("To,<br />Unity Health<br/>" & payersAndAddresses(i + 1) & "</p>", message)
+            Assert.Single(Regex.Matches(message.ToLowerInvariant(), "content-id: <hospitallogo.png>"))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SendMail_ToACustomerWithoutAddress_SaysNoMailWasSent()
+        Assert.Contains("ShowError('Warning','Mail not sent')", SendMail("BatchNo=B0009&Status=Sent&custcode=C002"))
     End Sub
 
     <Fact>
