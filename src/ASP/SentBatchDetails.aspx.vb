@@ -54,84 +54,69 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control3() As HtmlTitle
-        Dim result As HtmlTitle
         Dim ctrl As HtmlTitle = New HtmlTitle()
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl("Patient Feed Back Entry"))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control4() As HtmlLink
-        Dim result As HtmlLink
         Dim ctrl As HtmlLink = New HtmlLink()
         ' All stylesheet paths start with "../" and are relative to ~/Insurance/. Serving the page
         ' from a different folder depth breaks them.
         ctrl.Href = "../css/EMRStyle.css"
         CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text/css")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control5() As HtmlLink
-        Dim result As HtmlLink
         Dim ctrl As HtmlLink = New HtmlLink()
         ctrl.Href = "../css/LaundryStyle.css"
         CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text/css")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control6() As HtmlLink
-        Dim result As HtmlLink
         Dim ctrl As HtmlLink = New HtmlLink()
         ctrl.Href = "../css/EMRPatientRecord.css"
         CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text/css")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control7() As HtmlLink
-        Dim result As HtmlLink
         Dim ctrl As HtmlLink = New HtmlLink()
         ctrl.Href = "../jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css"
         CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control8() As HtmlLink
-        Dim result As HtmlLink
         Dim ctrl As HtmlLink = New HtmlLink()
         ctrl.Href = "../css/NSStyle.css"
         CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text/css")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control9() As HtmlLink
-        Dim result As HtmlLink
         Dim ctrl As HtmlLink = New HtmlLink()
         ctrl.Href = "../CSS/StyleForms.css"
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text/css")
         CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control2() As HtmlHead
-        Dim result As HtmlHead
         Dim ctrl As HtmlHead = New HtmlHead("head")
         Dim titleCtrl As HtmlTitle = __BuildControl__control3()
         Dim styleLink1, styleLink2, styleLink3, styleLink4, styleLink5, styleLink6 As HtmlLink
@@ -155,8 +140,7 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ' __Render__control2, which places static resource text between them. A child added to the
         ' head is not drawn unless that method also renders its index.
         ctrl.SetRenderMethodDelegate(New RenderMethod(AddressOf __Render__control2))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Private Sub __Render__control2(ByVal __w As HtmlTextWriter, ByVal parameterContainer As Control)
@@ -194,12 +178,10 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlScriptManager1() As ScriptManager
-        Dim result As ScriptManager
         Dim ctrl As ScriptManager = New ScriptManager()
         ScriptManager1 = ctrl
         ctrl.ID = "ScriptManager1"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -210,20 +192,17 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivLoadMessage() As UpdateProgress
-        Dim result As UpdateProgress
         Dim ctrl As UpdateProgress = New UpdateProgress()
         divLoadMessage = ctrl
         ' The progress markup is built by __BuildControl__control10 each time the template is
         ' instantiated.
         ctrl.ProgressTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control10))
         ctrl.ID = "divLoadMessage"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlLabel3() As Label
-        Dim result As Label
         Dim ctrl As Label = New Label()
         Label3 = ctrl
         ' The style-sheet skin is applied before ID and Text are set, so the values assigned after
@@ -231,13 +210,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "Label3"
         ctrl.Text = "Batch #"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control14() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 15%")
         Dim cellLabel As Label
@@ -246,13 +223,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         cellLabel = __BuildControlLabel3()
         parser.AddParsedSubObject(cellLabel)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtBatchNo() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtBatchNo = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
@@ -264,13 +239,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ' the posted value back into Value. All the header inputs share tabindex 3, so tabbing
         ' between them follows document order.
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control15() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 15%")
         Dim cellInput As HtmlInputText
@@ -279,25 +252,21 @@ Partial Public Class insurance_sentbatchdetails_aspx
         cellInput = __BuildControltxtBatchNo()
         parser.AddParsedSubObject(cellInput)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlLabel10() As Label
-        Dim result As Label
         Dim ctrl As Label = New Label()
         Label10 = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "Label10"
         ctrl.Text = "No Of Bills"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control16() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 15%")
         Dim cellLabel As Label
@@ -306,13 +275,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         cellLabel = __BuildControlLabel10()
         parser.AddParsedSubObject(cellLabel)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtNoOfBills() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtNoOfBills = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
@@ -321,13 +288,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ctrl.ID = "txtNoOfBills"
         CType(ctrl, IAttributeAccessor).SetAttribute("tabindex", "3")
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control17() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 15%")
         Dim cellInput As HtmlInputText
@@ -336,25 +301,21 @@ Partial Public Class insurance_sentbatchdetails_aspx
         cellInput = __BuildControltxtNoOfBills()
         parser.AddParsedSubObject(cellInput)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlLabel7() As Label
-        Dim result As Label
         Dim ctrl As Label = New Label()
         Label7 = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "Label7"
         ctrl.Text = "Insurance company"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control18() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 15%")
         Dim cellLabel As Label
@@ -363,13 +324,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         cellLabel = __BuildControlLabel7()
         parser.AddParsedSubObject(cellLabel)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtInsurance() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtInsurance = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
@@ -378,13 +337,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ctrl.ID = "txtInsurance"
         CType(ctrl, IAttributeAccessor).SetAttribute("tabindex", "3")
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control19() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         Dim cellInput As HtmlInputText
         Dim parser As IParserAccessor = ctrl
@@ -392,8 +349,7 @@ Partial Public Class insurance_sentbatchdetails_aspx
         cellInput = __BuildControltxtInsurance()
         parser.AddParsedSubObject(cellInput)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -416,28 +372,23 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control12() As HtmlTableRow
-        Dim result As HtmlTableRow
         Dim ctrl As HtmlTableRow = New HtmlTableRow()
         __BuildControl__control13(ctrl.Cells)
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlLabel2() As Label
-        Dim result As Label
         Dim ctrl As Label = New Label()
         Label2 = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "Label2"
         ctrl.Text = "Bills From"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control22() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "style1")
         Dim cellLabel As Label
@@ -446,13 +397,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         cellLabel = __BuildControlLabel2()
         parser.AddParsedSubObject(cellLabel)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtFromDate() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtFromDate = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
@@ -461,13 +410,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ctrl.ID = "txtFromDate"
         CType(ctrl, IAttributeAccessor).SetAttribute("tabindex", "3")
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control23() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "style1")
         Dim cellInput As HtmlInputText
@@ -476,25 +423,21 @@ Partial Public Class insurance_sentbatchdetails_aspx
         cellInput = __BuildControltxtFromDate()
         parser.AddParsedSubObject(cellInput)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlLabel5() As Label
-        Dim result As Label
         Dim ctrl As Label = New Label()
         Label5 = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "Label5"
         ctrl.Text = "Bills To"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control24() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "style1")
         Dim cellLabel As Label
@@ -503,13 +446,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         cellLabel = __BuildControlLabel5()
         parser.AddParsedSubObject(cellLabel)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtToDate() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtToDate = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
@@ -518,13 +459,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ctrl.ID = "txtToDate"
         CType(ctrl, IAttributeAccessor).SetAttribute("tabindex", "3")
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control25() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "style1")
         Dim cellInput As HtmlInputText
@@ -533,25 +472,21 @@ Partial Public Class insurance_sentbatchdetails_aspx
         cellInput = __BuildControltxtToDate()
         parser.AddParsedSubObject(cellInput)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlLabel6() As Label
-        Dim result As Label
         Dim ctrl As Label = New Label()
         Label6 = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "Label6"
         ctrl.Text = "TPA Name"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control26() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "style1")
         Dim cellLabel As Label
@@ -560,13 +495,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         cellLabel = __BuildControlLabel6()
         parser.AddParsedSubObject(cellLabel)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtTPA() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtTPA = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
@@ -575,13 +508,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("tabindex", "3")
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "bedshift_popup_txt2")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control27() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "style1")
         Dim cellInput As HtmlInputText
@@ -590,8 +521,7 @@ Partial Public Class insurance_sentbatchdetails_aspx
         cellInput = __BuildControltxtTPA()
         parser.AddParsedSubObject(cellInput)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -612,72 +542,59 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control20() As HtmlTableRow
-        Dim result As HtmlTableRow
         Dim ctrl As HtmlTableRow = New HtmlTableRow()
         __BuildControl__control21(ctrl.Cells)
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control30() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "style1")
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                   " & vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control31() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "style1")
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                   " & vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control32() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "style1")
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                   " & vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control33() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "style1")
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    " & vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlLabel1() As Label
-        Dim result As Label
         Dim ctrl As Label = New Label()
         Label1 = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "Label1"
         ctrl.Text = "Customer"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control34() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "style1")
         Dim cellLabel As Label
@@ -686,13 +603,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         cellLabel = __BuildControlLabel1()
         parser.AddParsedSubObject(cellLabel)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtCustomer() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtCustomer = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
@@ -701,24 +616,20 @@ Partial Public Class insurance_sentbatchdetails_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("tabindex", "3")
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "bedshift_popup_txt2")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdn_customer() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdn_customer = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdn_customer"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control35() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "style1")
         Dim cellInput As HtmlInputText
@@ -731,8 +642,7 @@ Partial Public Class insurance_sentbatchdetails_aspx
         cellHidden = __BuildControlhdn_customer()
         parser.AddParsedSubObject(cellHidden)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -755,11 +665,9 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control28() As HtmlTableRow
-        Dim result As HtmlTableRow
         Dim ctrl As HtmlTableRow = New HtmlTableRow()
         __BuildControl__control29(ctrl.Cells)
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -774,201 +682,165 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltblIp() As HtmlTable
-        Dim result As HtmlTable
         Dim ctrl As HtmlTable = New HtmlTable()
         tblIp = ctrl
         ctrl.Width = "100%"
         ctrl.ID = "tblIp"
         __BuildControl__control11(ctrl.Rows)
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlval0() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         val0 = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "val0"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlval1() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         val1 = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "val1"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlval2() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         val2 = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "val2"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlval3() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         val3 = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "val3"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlval4() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         val4 = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "val4"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlval5() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         val5 = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "val5"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdnptno() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnptno = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnptno"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdnIpNo() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnIpNo = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnIpNo"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdnFormSlNo() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnFormSlNo = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnFormSlNo"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdn_custcode() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdn_custcode = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdn_custcode"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdnFBSlNo() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnFBSlNo = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnFBSlNo"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdnFbDate() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnFbDate = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnFbDate"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdnType() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnType = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnType"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhidFolderName() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hidFolderName = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidFolderName"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdnCheckFileUploaded1() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnCheckFileUploaded1 = ctrl
         ctrl.ID = "hdnCheckFileUploaded1"
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdnCheckFileUploaded2() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnCheckFileUploaded2 = ctrl
         ctrl.ID = "hdnCheckFileUploaded2"
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdndecimal() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdndecimal = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdndecimal"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1018,14 +890,12 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control42() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.DataField = "SLNO"
         field.HeaderText = "Sl#"
         __BuildControl__control43(field.HeaderStyle)
         __BuildControl__control44(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1042,14 +912,12 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control45() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.DataField = "Module"
         field.HeaderText = "Module"
         __BuildControl__control46(field.HeaderStyle)
         __BuildControl__control47(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1066,14 +934,12 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control48() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.DataField = "PTNO"
         field.HeaderText = "Patient ID"
         __BuildControl__control49(field.HeaderStyle)
         __BuildControl__control50(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1090,14 +956,12 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control51() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.DataField = "PATIENTNAME"
         field.HeaderText = "Patient Name"
         __BuildControl__control52(field.HeaderStyle)
         __BuildControl__control53(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1114,14 +978,12 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control54() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.DataField = "OPNO"
         field.HeaderText = "Bill #"
         __BuildControl__control55(field.HeaderStyle)
         __BuildControl__control56(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1138,7 +1000,6 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control57() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.DataField = "OPDATE"
         field.HeaderText = "Bill Date"
@@ -1148,8 +1009,7 @@ Partial Public Class insurance_sentbatchdetails_aspx
         field.DataFormatString = "{0:dd/MM/yyyy}"
         __BuildControl__control58(field.HeaderStyle)
         __BuildControl__control59(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1166,14 +1026,12 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control60() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.DataField = "Insurance"
         field.HeaderText = "Insurance Company"
         __BuildControl__control61(field.HeaderStyle)
         __BuildControl__control62(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1190,14 +1048,12 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control63() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.DataField = "TPA"
         field.HeaderText = "TPA"
         __BuildControl__control64(field.HeaderStyle)
         __BuildControl__control65(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1214,14 +1070,12 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control66() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.DataField = "Customer"
         field.HeaderText = "Customer"
         __BuildControl__control67(field.HeaderStyle)
         __BuildControl__control68(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1238,14 +1092,12 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control69() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.DataField = "INSURANCECLAIM"
         field.HeaderText = "Claim #"
         __BuildControl__control70(field.HeaderStyle)
         __BuildControl__control71(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1262,7 +1114,6 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control72() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.DataField = "VISITDATE"
         field.HeaderText = "Visit Date"
@@ -1270,8 +1121,7 @@ Partial Public Class insurance_sentbatchdetails_aspx
         field.DataFormatString = "{0:dd/MM/yyyy}"
         __BuildControl__control73(field.HeaderStyle)
         __BuildControl__control74(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1288,14 +1138,12 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control75() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.DataField = "Resub_Count"
         field.HeaderText = "Resubmission Count"
         __BuildControl__control76(field.HeaderStyle)
         __BuildControl__control77(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1312,7 +1160,6 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control78() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         ' There is no DataFormatString on the amount columns. Each value is shown with the default
         ' formatting of its own type under the current culture, so the number of decimals depends
@@ -1321,8 +1168,7 @@ Partial Public Class insurance_sentbatchdetails_aspx
         field.HeaderText = "Amount"
         __BuildControl__control79(field.HeaderStyle)
         __BuildControl__control80(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1339,14 +1185,12 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control81() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.DataField = "RPN_PTPAYABLE"
         field.HeaderText = "Patient Paid"
         __BuildControl__control82(field.HeaderStyle)
         __BuildControl__control83(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1363,14 +1207,12 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control84() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.DataField = "CREDITAMOUNT"
         field.HeaderText = "Credit Amount"
         __BuildControl__control85(field.HeaderStyle)
         __BuildControl__control86(field.ItemStyle)
-        result = field
-        Return result
+        Return field
     End Function
 
     ''' <summary>
@@ -1415,7 +1257,6 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlgrdBatch() As GridView
-        Dim result As GridView
         Dim ctrl As GridView = New GridView()
         grdBatch = ctrl
         ' The skin goes first here too, so the explicit grid settings below override it.
@@ -1441,98 +1282,79 @@ Partial Public Class insurance_sentbatchdetails_aspx
         __BuildControl__control39(ctrl.PagerSettings)
         __BuildControl__control40(ctrl.PagerStyle)
         __BuildControl__control41(ctrl.Columns)
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control88() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.HeaderText = "Sl#"
         field.DataField = ""
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control89() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.HeaderText = "IP #/Hospital #"
         field.DataField = "IPNO"
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control90() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.HeaderText = "Patient Name"
         field.DataField = ""
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control91() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.HeaderText = "UHID/CCN of Insurance Co"
         field.DataField = ""
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control92() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.HeaderText = "Bill#"
         field.DataField = ""
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control93() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.HeaderText = "Bill Date"
         field.DataField = ""
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control94() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.HeaderText = "Bill Amount"
         field.DataField = ""
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control95() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.HeaderText = "Patient Paid"
         field.DataField = ""
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control96() As BoundField
-        Dim result As BoundField
         Dim field As BoundField = New BoundField()
         field.HeaderText = "Net Amount"
         field.DataField = ""
-        result = field
-        Return result
+        Return field
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1559,7 +1381,6 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdn_grid() As GridView
-        Dim result As GridView
         Dim ctrl As GridView = New GridView()
         hdn_grid = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
@@ -1567,13 +1388,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ' AutoGenerateColumns is left at its default of True. When this grid is bound, a column
         ' for each data field is added after the nine declared ones.
         __BuildControl__control87(ctrl.Columns)
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControllbl_totalamt() As Label
-        Dim result As Label
         Dim ctrl As Label = New Label()
         lbl_totalamt = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
@@ -1582,13 +1401,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ' script can find it by that literal id. Another control with the same ID would produce a
         ' duplicate id in the page.
         ctrl.ClientIDMode = ClientIDMode.Static
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivLbl_Mode() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
         divLbl_Mode = ctrl
         ctrl.ID = "divLbl_Mode"
@@ -1598,13 +1415,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "bedshift_popup_txt2")
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtSender() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
         txtSender = ctrl
         ctrl.ID = "txtSender"
@@ -1614,13 +1429,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ' This is a fixed caption for the value shown in divLbl_Courier. It has no server-set
         ' content.
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        Courier Company" & vbCrLf & "                                    "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivLbl_Courier() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
         divLbl_Courier = ctrl
         ctrl.ID = "divLbl_Courier"
@@ -1628,13 +1441,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "bedshift_popup_txt2")
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivConstmentNo() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
         divConstmentNo = ctrl
         ctrl.ID = "divConstmentNo"
@@ -1643,13 +1454,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         Dim parser As IParserAccessor = ctrl
         ' A fixed caption for the value shown in divLbl_ConstmentNo.
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        Consignment #" & vbCrLf & "                                    "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivLbl_ConstmentNo() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
         divLbl_ConstmentNo = ctrl
         ctrl.ID = "divLbl_ConstmentNo"
@@ -1657,13 +1466,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "bedshift_popup_txt2")
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivLbl_Date() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
         divLbl_Date = ctrl
         ctrl.ID = "divLbl_Date"
@@ -1671,13 +1478,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "bedshift_popup_txt2")
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivLbl_Remarks() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
         divLbl_Remarks = ctrl
         ctrl.ID = "divLbl_Remarks"
@@ -1687,39 +1492,33 @@ Partial Public Class insurance_sentbatchdetails_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "bedshift_popup_txt2")
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtDate() As TextBox
-        Dim result As TextBox
         Dim ctrl As TextBox = New TextBox()
         txtDate = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "txtDate"
         ctrl.CssClass = "Mandatory"
         ctrl.Width = New Unit(72.0R, UnitType.Pixel)
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldiv_attach1() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim ctrl As HtmlTableCell = New HtmlTableCell("td")
         div_attach1 = ctrl
         ctrl.ID = "div_attach1"
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 10%")
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                Attachment" & vbCrLf & "                            "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlImgClaim() As HtmlImage
-        Dim result As HtmlImage
         Dim ctrl As HtmlImage = New HtmlImage()
         ImgClaim = ctrl
         ' This path is also relative to the Insurance folder.
@@ -1729,13 +1528,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("title", "View Attachment")
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 32%; ")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "viewattach cssBlink")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtRemarks() As TextBox
-        Dim result As TextBox
         Dim ctrl As TextBox = New TextBox()
         txtRemarks = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
@@ -1745,13 +1542,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ' MultiLine renders a textarea. The inline height and resize: none keep its size fixed.
         ctrl.TextMode = TextBoxMode.MultiLine
         ctrl.Width = New Unit(90.0R, UnitType.Percentage)
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtnSave() As Button
-        Dim result As Button
         Dim ctrl As Button = New Button()
         btnSave = ctrl
         ' Controls built inside the panel template get this page as their TemplateControl, so
@@ -1771,13 +1566,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ' click it. Using it also makes the page emit the __doPostBack function that the anchors
         ' in this panel call.
         ctrl.UseSubmitBehavior = False
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtnMail() As Button
-        Dim result As Button
         Dim ctrl As Button = New Button()
         btnMail = ctrl
         ctrl.TemplateControl = Me
@@ -1787,13 +1580,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ctrl.Text = "Send Mail"
         ctrl.CssClass = "NewButton"
         ctrl.UseSubmitBehavior = False
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtnLoadIngredients() As Button
-        Dim result As Button
         Dim ctrl As Button = New Button()
         btnLoadIngredients = ctrl
         ctrl.TemplateControl = Me
@@ -1805,25 +1596,21 @@ Partial Public Class insurance_sentbatchdetails_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "width: 100px; display: none;")
         ctrl.Text = "Load"
         ctrl.CssClass = "NewButton"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdnremoveButn() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnremoveButn = ctrl
         ctrl.TemplateControl = Me
         ctrl.ID = "hdnremoveButn"
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl_a_claim() As HtmlAnchor
-        Dim result As HtmlAnchor
         Dim ctrl As HtmlAnchor = New HtmlAnchor()
         _a_claim = ctrl
         ctrl.TemplateControl = Me
@@ -1834,13 +1621,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ' ID is renamed or the anchor is moved into a naming container, this string must change
         ' too. The handler also needs __doPostBack to be defined on the page.
         CType(ctrl, IAttributeAccessor).SetAttribute("onclick", "__doPostBack('_a_claim', '');")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl_a_file() As HtmlAnchor
-        Dim result As HtmlAnchor
         Dim ctrl As HtmlAnchor = New HtmlAnchor()
         _a_file = ctrl
         ctrl.TemplateControl = Me
@@ -1849,8 +1634,7 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ' Same rule as _a_claim: the string must equal this anchor's UniqueID, or the postback
         ' finds no control to raise the event on.
         CType(ctrl, IAttributeAccessor).SetAttribute("onclick", "__doPostBack('_a_file', '');")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1887,7 +1671,6 @@ Partial Public Class insurance_sentbatchdetails_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlUpdatePanel1() As UpdatePanel
-        Dim result As UpdatePanel
         Dim ctrl As UpdatePanel = New UpdatePanel()
         UpdatePanel1 = ctrl
         ' The panel's content is whatever __BuildControl__control97 builds. Controls outside it,
@@ -1895,13 +1678,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ' partial postback. Server changes to them during one do not reach the browser.
         ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control97))
         ctrl.ID = "UpdatePanel1"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdn_value() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdn_value = ctrl
         ctrl.ID = "hdn_value"
@@ -1909,13 +1690,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ' Static client ID, so script can find it as "hdn_value"; the same duplicate-id rule
         ' applies.
         ctrl.ClientIDMode = ClientIDMode.Static
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControllitData() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
         litData = ctrl
         ctrl.ID = "litData"
@@ -1923,26 +1702,22 @@ Partial Public Class insurance_sentbatchdetails_aspx
         ctrl.ClientIDMode = ClientIDMode.Static
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdn_data() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         hdn_data = ctrl
         ctrl.ID = "hdn_data"
         ' This is a text input, not a hidden one; it is out of sight only because hiddendiv is
         ' hidden. Its client ID is static: "hdn_data".
         ctrl.ClientIDMode = ClientIDMode.Static
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhiddendiv() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
         hiddendiv = ctrl
         ctrl.ID = "hiddendiv"
@@ -1963,13 +1738,11 @@ Partial Public Class insurance_sentbatchdetails_aspx
         dataInput = __BuildControlhdn_data()
         parser.AddParsedSubObject(dataInput)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlform1() As HtmlForm
-        Dim result As HtmlForm
         Dim ctrl As HtmlForm = New HtmlForm()
         form1 = ctrl
         ctrl.ID = "form1"
@@ -2111,8 +1884,7 @@ Partial Public Class insurance_sentbatchdetails_aspx
         hiddenDivCtrl = __BuildControlhiddendiv()
         parser.AddParsedSubObject(hiddenDivCtrl)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
