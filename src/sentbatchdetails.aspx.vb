@@ -271,7 +271,7 @@ Partial Class PF_PatientFeedBackEntry
                 Dim TotalNetAmount As Double = 0
                 Dim TotalPatientPaidAmount As Double = 0
                 Dim GenFn As New GenFunction
-                Dim details As Date
+                Dim billDate As Date
                 sb.AppendLine("<table class='TableData' style='width:100%;'>")
                 For rwNo = 0 To grid.Rows.Count - 1
                     sb.AppendLine("<tr>")
@@ -287,8 +287,8 @@ Partial Class PF_PatientFeedBackEntry
                     sb.AppendLine("<td class='TableData'style='width:15%;white-space:normal;' >" & grid.Rows(rwNo)("POCODE").ToString & "</td>")
                     sb.AppendLine("<td class='TableData'style='width:8%;white-space:normal;' >" & grid.Rows(rwNo)("Customer").ToString & "</td>")
                     sb.AppendLine("<td class='TableData'style='width:8%;white-space:normal;' >" & grid.Rows(rwNo)("OPNO").ToString & "</td>")
-                    GenFn.ConvertToDate(grid.Rows(rwNo)("OPDATE"), details, "dd/MM/yyyy")
-                    sb.AppendLine("<td class='TableData'style='width:8%;white-space:normal;' >" & GenFn.GetDateString(details, "dd/MM/yyyy") & "</td>")
+                    GenFn.ConvertToDate(grid.Rows(rwNo)("OPDATE"), billDate, "dd/MM/yyyy")
+                    sb.AppendLine("<td class='TableData'style='width:8%;white-space:normal;' >" & GenFn.GetDateString(billDate, "dd/MM/yyyy") & "</td>")
                     sb.AppendLine("<td class='TableData'style='text-align:right;width:12%;white-space:normal;' >" & Format(Val(grid.Rows(rwNo)("NETAMOUNT").ToString), "#0.00") & "</td>")
                     sb.AppendLine("<td class='TableData'style='text-align:right;width:12%;white-space:normal;' >" & Format(Val(grid.Rows(rwNo)("RPN_PTPAYABLE").ToString), "#0.00") & "</td>")
                     sb.AppendLine("<td class='TableData'style='text-align:right;width:12%;white-space:normal;' >" & Format(Val(grid.Rows(rwNo)("CREDITAMOUNT").ToString), "#0.00") & "</td>")
